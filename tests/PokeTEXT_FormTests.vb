@@ -69,7 +69,10 @@ Public Class PokeTEXT_FormTests
     <Fact>
     Public Sub 参照で選んだDMPが参照ファイルに出る()
         File.WriteAllBytes(DMP, {})
-        窓が開いたら(Sub(窓) SendKeys.Send(DMP & "{ENTER}"))
+        窓が開いたら(Sub(窓)
+                         窓.ActiveControl.Text = DMP
+                         窓.AcceptButton.PerformClick()
+                     End Sub)
         部品(Of Button)("参照").PerformClick()
         Assert.Equal(DMP, 部品(Of TextBox)("参照ファイル名表示").Text)
     End Sub
