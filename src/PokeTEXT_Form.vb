@@ -135,7 +135,7 @@ Partial Public Class PokeTEXT_Form
             Else
                 '全てチェック無しの場合は制御文字 [ ] の後に改行を入れる。
                 蓄積データ.Append(変換文字)
-                If 番号 >= 0 AndAlso 変換文字.StartsWith("[") AndAlso 変換文字.EndsWith("]") Then 蓄積データ.Append(vbCrLf)
+                If 変換文字.StartsWith("[") AndAlso 変換文字.EndsWith("]") Then 蓄積データ.Append(vbCrLf)
             End If
 
             '一定量のデータが蓄積したらファイルに追記する。
