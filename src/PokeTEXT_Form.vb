@@ -32,14 +32,15 @@ Partial Public Class PokeTEXT_Form
     End Sub
 
     Public Function GetLinesOfTextFile(ByVal FileName As String) As ULong
-        Dim sr As New StreamReader(FileName)
-        Dim i As Integer
-        ' An empty file gives 0.
-        Do While sr.Peek() >= 0
-            sr.ReadLine()
-            i += 1
-        Loop
-        Return CULng(i)
+        Using sr As New StreamReader(FileName)
+            Dim i As Integer
+            ' An empty file gives 0.
+            Do While sr.Peek() >= 0
+                sr.ReadLine()
+                i += 1
+            Loop
+            Return CULng(i)
+        End Using
     End Function
     Private Sub 参照_Click(sender As Object, e As EventArgs) Handles 参照.Click
 
