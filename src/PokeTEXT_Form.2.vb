@@ -49,8 +49,6 @@ Partial Public Class PokeTEXT_Form
         End Try
     End Sub
 
-    'Windows フォーム デザイナーで必要です。
-
     'メモ: 以下のプロシージャは Windows フォーム デザイナーで必要です。
     'Windows フォーム デザイナーを使用して変更できます。  
     'コード エディターを使って変更しないでください。

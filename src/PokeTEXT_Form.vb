@@ -3,7 +3,7 @@ Imports System.IO
 Partial Public Class PokeTEXT_Form
     Inherits System.Windows.Forms.Form
 
-    'フォームは Windows フォーム デザイナーで必要です。
+    'Windows フォーム デザイナーで必要です。
     Private components As System.ComponentModel.IContainer
 
     Friend WithEvents 参照 As Button
